@@ -51,6 +51,7 @@ Partial Class TrabajadoresPT
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPreciosPactados = New System.Windows.Forms.TabPage()
         Me.cmd_HorarioSemanal = New System.Windows.Forms.Button()
+        Me.cmd_PlusAlimentacion = New System.Windows.Forms.Button()
         Me.cmd_DetallePrecioPactado = New System.Windows.Forms.Button()
         Me.grid_PreciosPactados = New System.Windows.Forms.DataGridView()
         Me.CODIGO = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -64,6 +65,7 @@ Partial Class TrabajadoresPT
         Me.BONUS = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.H_COMISIONES = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.COMISOES = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.NUMPROPUESTA = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TabHExtraNocturnidad = New System.Windows.Forms.TabPage()
         Me.Grid_Extra = New System.Windows.Forms.DataGridView()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -191,6 +193,7 @@ Partial Class TrabajadoresPT
         '
         'TabPreciosPactados
         '
+        Me.TabPreciosPactados.Controls.Add(Me.cmd_PlusAlimentacion)
         Me.TabPreciosPactados.Controls.Add(Me.cmd_HorarioSemanal)
         Me.TabPreciosPactados.Controls.Add(Me.cmd_DetallePrecioPactado)
         Me.TabPreciosPactados.Controls.Add(Me.grid_PreciosPactados)
@@ -210,6 +213,15 @@ Partial Class TrabajadoresPT
         Me.cmd_HorarioSemanal.Text = "Horario Semanal"
         Me.cmd_HorarioSemanal.UseVisualStyleBackColor = True
         '
+        'cmd_PlusAlimentacion
+        '
+        Me.cmd_PlusAlimentacion.Location = New System.Drawing.Point(1006, 139)
+        Me.cmd_PlusAlimentacion.Name = "cmd_PlusAlimentacion"
+        Me.cmd_PlusAlimentacion.Size = New System.Drawing.Size(70, 46)
+        Me.cmd_PlusAlimentacion.TabIndex = 37
+        Me.cmd_PlusAlimentacion.Text = "Plus Alimentación"
+        Me.cmd_PlusAlimentacion.UseVisualStyleBackColor = True
+        '
         'cmd_DetallePrecioPactado
         '
         Me.cmd_DetallePrecioPactado.Location = New System.Drawing.Point(1006, 30)
@@ -222,7 +234,7 @@ Partial Class TrabajadoresPT
         'grid_PreciosPactados
         '
         Me.grid_PreciosPactados.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grid_PreciosPactados.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CODIGO, Me.TRABAJADOR, Me.FECALTA, Me.FECBAJA, Me.HORAS_MES, Me.DataGridViewTextBoxColumn5, Me.H_CONTRATO, Me.VENCIMENTO, Me.BONUS, Me.H_COMISIONES, Me.COMISOES})
+        Me.grid_PreciosPactados.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CODIGO, Me.TRABAJADOR, Me.FECALTA, Me.FECBAJA, Me.HORAS_MES, Me.DataGridViewTextBoxColumn5, Me.H_CONTRATO, Me.VENCIMENTO, Me.BONUS, Me.H_COMISIONES, Me.COMISOES, Me.NUMPROPUESTA})
         Me.grid_PreciosPactados.Location = New System.Drawing.Point(3, 3)
         Me.grid_PreciosPactados.Name = "grid_PreciosPactados"
         Me.grid_PreciosPactados.Size = New System.Drawing.Size(997, 503)
@@ -293,6 +305,11 @@ Partial Class TrabajadoresPT
         '
         Me.COMISOES.HeaderText = "COMISSÕES"
         Me.COMISOES.Name = "COMISOES"
+        '
+        'NUMPROPUESTA
+        '
+        Me.NUMPROPUESTA.HeaderText = "Nº PROPUESTA"
+        Me.NUMPROPUESTA.Name = "NUMPROPUESTA"
         '
         'TabHExtraNocturnidad
         '
@@ -767,6 +784,7 @@ Partial Class TrabajadoresPT
     Friend WithEvents gridAusencias As DataGridView
     Friend WithEvents cmd_ExportarExcel As Button
     Friend WithEvents cmd_HorarioSemanal As Button
+    Friend WithEvents cmd_PlusAlimentacion As Button
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents sg_GastosDesplazamiento As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -804,6 +822,7 @@ Partial Class TrabajadoresPT
     Friend WithEvents BONUS As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents H_COMISIONES As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents COMISOES As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NUMPROPUESTA As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents FECHA1 As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -713,6 +713,13 @@ Public Class TrabajadoresPT
         FestivosDetalle = Nothing
 
     End Sub
+    Private Sub cmd_PlusAlimentacion_Click(sender As System.Object, e As System.EventArgs) Handles cmd_PlusAlimentacion.Click
+        'Llamo al formulario que me muestra los días del mes en que el trabajador seleccionado hizo más de 5 horas
+        Dim PlusAlimentacion As New DetallePlusAlimentacion
+        PlusAlimentacion.EstablecerCodProductor(grid_PreciosPactados.CurrentRow.Cells(0).Value)
+        PlusAlimentacion.EstablecerMes(ObtenerMesCombo() + ObtenerAnhoCombo())
+        PlusAlimentacion.ShowDialog()
+    End Sub
     Private Sub cmd_DetalleAusencias_Click(sender As System.Object, e As System.EventArgs) Handles cmd_DetalleAusencias.Click
         'Llamo al formulario que me muestra el detalle diario de las Ausencias Injustificadas de un trabajador
         Dim AusenciasDetalle As DetalleAusencias
@@ -753,10 +760,10 @@ Public Class TrabajadoresPT
             'Actualizamos tabla de envio unico con el id de envio
             Fecha = "01" + "/" + ObtenerMesCombo() + "/" + CStr(Year(Now))
             NumPropuesta = 1
-            InsertarEnvioUnicoPT(CodInstalacion, grid_PreciosPactados.Rows(i).Cells("CODIGO").Value, NumPropuesta, ObtenerMesCombo() + Format(Year(Now), "0000"),
+            InsertarEnvioUnicoPT(CodInstalacion, grid_PreciosPactados.Rows(i).Cells("CODIGO").Value, NumPropuesta, ObtenerMesCombo() + ObtenerAnhoCombo(),
                                grid_PreciosPactados.Rows(i).Cells("HORAS_MES").Value, grid_PreciosPactados.Rows(i).Cells("VENCIMENTO").Value,
                              grid_PreciosPactados.Rows(i).Cells("BONUS").Value,
-                             grid_PreciosPactados.Rows(i).Cells("HORAS_PT").Value, grid_PreciosPactados.Rows(i).Cells("IMPORTE_PT").Value)
+                             grid_PreciosPactados.Rows(i).Cells("H_COMISIONES").Value, grid_PreciosPactados.Rows(i).Cells("COMISOES").Value)
 
             grid_PreciosPactados.Rows(i).Cells("NUMPROPUESTA").Value = NumPropuesta
             j = j + 1

@@ -9,6 +9,8 @@ Namespace My
             Me.EnableVisualStyles = True
             Me.SaveMySettingsOnExit = True
             Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+            'Con Mono, las llamadas síncronas al servicio web se quedan esperando en un hilo con el contexto de Windows Forms
+            Global.System.Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
         End Sub
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
