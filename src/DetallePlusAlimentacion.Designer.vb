@@ -32,7 +32,7 @@ Partial Class DetallePlusAlimentacion
         'Grid_PlusAlimentacion
         '
         Me.Grid_PlusAlimentacion.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Grid_PlusAlimentacion.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CENTRO, Me.FECHA, Me.HORAS})
+        Me.Grid_PlusAlimentacion.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.FECHA, Me.HORAS})
         Me.Grid_PlusAlimentacion.Location = New System.Drawing.Point(0, 3)
         Me.Grid_PlusAlimentacion.Name = "Grid_PlusAlimentacion"
         Me.Grid_PlusAlimentacion.Size = New System.Drawing.Size(570, 324)

@@ -1,7 +1,7 @@
 -- Stand-in: schema of the company's Oracle database (HORARIOS, SIDECU1, SYNERO) on PostgreSQL 15 with orafce,
 -- holding only the tables and columns that EnvioUnicoPT's SQL and the stand-in's operations use.
 -- SIDECU1 is the web service user's own schema; HORARIOS also stands for the database link @HORARIOS.
-DROP DATABASE IF EXISTS enviounico;
+DROP DATABASE IF EXISTS enviounico WITH (FORCE);
 DROP ROLE IF EXISTS sidecu1;
 CREATE ROLE sidecu1 LOGIN;
 CREATE DATABASE enviounico OWNER sidecu1 ENCODING 'UTF8' TEMPLATE template0;
@@ -17,7 +17,7 @@ SET search_path = sidecu1, horarios, oracle, pg_catalog, public;
 -- Oracle's NUMBER, DATE - DATE in days, SUM over numbers written with a decimal comma, text compared with a number
 CREATE DOMAIN number AS numeric;
 CREATE FUNCTION dias_entre(a timestamp, b timestamp) RETURNS numeric IMMUTABLE LANGUAGE sql
-    AS 'SELECT EXTRACT(EPOCH FROM a - b) / 86400';
+    AS 'SELECT EXTRACT(EPOCH FROM a OPERATOR(pg_catalog.-) b) / 86400';
 CREATE OPERATOR - (LEFTARG = timestamp, RIGHTARG = timestamp, FUNCTION = dias_entre);
 CREATE FUNCTION sumar_texto(s numeric, v text) RETURNS numeric IMMUTABLE LANGUAGE sql
     AS 'SELECT CASE WHEN v IS NULL THEN s ELSE COALESCE(s, 0) + REPLACE(v, '','', ''.'')::numeric END';

@@ -33,6 +33,7 @@ Public Interface WebService1Soap
     Function CargarHorasExtraPT(FiltroFecha As String, FiltroCentro As String, Pass As String) As DataTable
 End Interface
 
+<ServiceBehavior(IncludeExceptionDetailInFaults:=True)>
 Public Class Servicio
     Implements WebService1Soap
 
@@ -141,9 +142,17 @@ Public Class Servicio
     Private Function Consultar(Sql As String, Pass As String, ParamArray Parametros() As NpgsqlParameter) As DataTable
         Dim Tabla As New DataTable("Tabla")
         Usar(Pass, Sql, Parametros, Sub(Comando) Tabla.Load(Comando.ExecuteReader()))
+        ' Como en Oracle: nombres de columna en mayúsculas y números sin ceros a la derecha
         For Each Columna As DataColumn In Tabla.Columns
             Columna.ColumnName = Columna.ColumnName.ToUpperInvariant()
+            Columna.ReadOnly = False
+            If Columna.DataType Is GetType(Decimal) Then
+                For Each Fila As DataRow In Tabla.Rows
+                    If Not IsDBNull(Fila(Columna)) Then Fila(Columna) = CDec(Fila(Columna)) / 1.0000000000000000000000000000D
+                Next
+            End If
         Next
+        Tabla.AcceptChanges()
         Return Tabla
     End Function
 

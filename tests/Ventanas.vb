@@ -1,0 +1,59 @@
+Imports EnvioUnicoPT.WebServiceEnvioUnico
+
+' Cada prueba empieza como el programa: sin el contexto de sincronización de Windows Forms (My Project/Application.Designer.vb)
+Public MustInherit Class Prueba
+    Shared Sub New()
+        WindowsFormsSynchronizationContext.AutoInstall = False
+    End Sub
+End Class
+
+' Lo que las pruebas comparten: abrir TrabajadoresPT como lo abre frmLogin, cerrar las ventanas modales y leer la base de datos
+Module Ventanas
+    Function AbrirTrabajadores(Optional Mes As String = "NOVIEMBRE", Optional Anho As String = "2026") As TrabajadoresPT
+        Dim Trabajadores As New TrabajadoresPT
+        Trabajadores.EstablecerInstalacion(My.Settings.CodigoInstalacion)
+        Trabajadores.EstablecerUsuario(5)
+        Trabajadores.Show()
+        Trabajadores.cbo_Mes.Text = Mes
+        Trabajadores.cbo_Anho.Text = Anho
+        Return Trabajadores
+    End Function
+
+    ' Hace Accion; cada ventana que se abre mientras tanto pasa por Ver y luego se cierra
+    Sub AlAbrirse(Ver As Action(Of Form), Accion As Action)
+        Dim Vistas As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim Reloj As New Timer With {.Interval = 100}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If Ventana.Visible AndAlso Not Vistas.Contains(Ventana) Then
+                                           Vistas.Add(Ventana)
+                                           Ver(Ventana)
+                                           Ventana.Close()
+                                       End If
+                                   Next
+                               End Sub
+        Reloj.Start()
+        Try
+            Accion()
+        Finally
+            Reloj.Dispose()
+        End Try
+    End Sub
+
+    Function Consultar(Sql As String) As DataTable
+        Return New WebService1SoapClient().ObtenerTabla(Sql, My.Settings.Password)
+    End Function
+
+    Function Celdas(Grid As DataGridView) As List(Of String())
+        Return (From Fila As DataGridViewRow In Grid.Rows Where Not Fila.IsNewRow
+                Select (From Celda As DataGridViewCell In Fila.Cells Select Convert.ToString(Celda.Value)).ToArray()).ToList()
+    End Function
+End Module
+
+Module Mensajes
+    ' El texto de un MsgBox o MessageBox de Mono, o el título de cualquier otra ventana
+    Function TextoDe(Ventana As Form) As String
+        Dim Campo = Ventana.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(Campo Is Nothing, Ventana.Text, CStr(Campo.GetValue(Ventana)))
+    End Function
+End Module
