@@ -14,6 +14,7 @@ Public Class TrabajadoresTests
     <Fact>
     Public Sub AlAbrirseCargaMesesAñoInstalacionesYDepartamentos()
         Using Trabajadores As New TrabajadoresPT
+            Trabajadores.EstablecerInstalacion(My.Settings.CodigoInstalacion)
             Trabajadores.EstablecerUsuario(5)
             Trabajadores.Show()
             Assert.Equal(12, Trabajadores.cbo_Mes.Items.Count)

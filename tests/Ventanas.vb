@@ -4,6 +4,7 @@ Imports EnvioUnicoPT.WebServiceEnvioUnico
 Public MustInherit Class Prueba
     Shared Sub New()
         WindowsFormsSynchronizationContext.AutoInstall = False
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
     End Sub
 End Class
 
@@ -19,15 +20,20 @@ Module Ventanas
         Return Trabajadores
     End Function
 
-    ' Hace Accion; cada ventana que se abre mientras tanto pasa por Ver y luego se cierra
+    ' Hace Accion; cada ventana que se abre mientras tanto pasa por Ver y luego se cierra. Lo que falle en Ver se lanza al final
     Sub AlAbrirse(Ver As Action(Of Form), Accion As Action)
         Dim Vistas As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim Fallo As Exception = Nothing
         Dim Reloj As New Timer With {.Interval = 100}
         AddHandler Reloj.Tick, Sub()
                                    For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If Ventana.Visible AndAlso Not Vistas.Contains(Ventana) Then
                                            Vistas.Add(Ventana)
-                                           Ver(Ventana)
+                                           Try
+                                               Ver(Ventana)
+                                           Catch ex As Exception
+                                               If Fallo Is Nothing Then Fallo = ex
+                                           End Try
                                            Ventana.Close()
                                        End If
                                    Next
@@ -38,6 +44,7 @@ Module Ventanas
         Finally
             Reloj.Dispose()
         End Try
+        If Fallo IsNot Nothing Then Throw New Exception(Fallo.Message, Fallo)
     End Sub
 
     Function Consultar(Sql As String) As DataTable

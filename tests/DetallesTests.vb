@@ -1,0 +1,82 @@
+' Cada ventana de detalle, abierta con su botón para el trabajador elegido en su pestaña
+Public Class DetallesTests
+    Inherits Prueba
+
+    Private Function Abrir(Of Detalle As Form)(Pestaña As Func(Of TrabajadoresPT, TabPage), Grid As Func(Of TrabajadoresPT, DataGridView),
+                                               Boton As Func(Of TrabajadoresPT, Button), Codigo As String, Optional Ver As Action(Of Detalle) = Nothing) As Detalle
+        Dim Abierta As Detalle = Nothing
+        Using Trabajadores = AbrirTrabajadores()
+            Trabajadores.cmd_Actualizar.PerformClick()
+            Trabajadores.TabControl1.SelectedTab = Pestaña(Trabajadores)
+            Dim Lista = Grid(Trabajadores)
+            Lista.CurrentCell = Lista.Rows.Cast(Of DataGridViewRow).Single(Function(F) CStr(F.Cells(0).Value) = Codigo).Cells(0)
+            AlAbrirse(Sub(Ventana)
+                          If TypeOf Ventana Is Detalle AndAlso Abierta Is Nothing Then
+                              Abierta = Ventana
+                              If Ver IsNot Nothing Then Ver(Abierta)
+                          End If
+                      End Sub, Sub() Boton(Trabajadores).PerformClick())
+        End Using
+        Return Abierta
+    End Function
+
+    <Fact>
+    Public Sub VerDetalleMuestraElDiaADiaYLosResumenes()
+        Dim Detalle = Abrir(Of DetallePactadosPT)(Function(T) T.TabPreciosPactados, Function(T) T.grid_PreciosPactados, Function(T) T.cmd_DetallePrecioPactado, "0001")
+        Assert.Equal({"02/11/2026|SALA FITNESS|4|40", "03/11/2026|SALA FITNESS|6|60", "04/11/2026|SALA FITNESS|3|30", "05/11/2026|CLASE AGUA|1,5|18"},
+                     Celdas(Detalle.grid_PreciosPactados).Select(Function(F) String.Join("|", F)))
+        Assert.Equal({"CLASE AGUA|1,5|18", "SALA FITNESS|13|130"}, Celdas(Detalle.grid_PactadosPorActividad).Select(Function(F) String.Join("|", F)))
+        Assert.Equal({"4", "6", "3", "1,5"}, Celdas(Detalle.Grid_PactadosDia).Select(Function(F) F(1)))
+    End Sub
+
+    <Fact>
+    Public Sub HorarioSemanalValidaYAnulaSemanas()
+        ' La semana del 9 empieza sin validar; una validada con 3 horas que ahora tiene 4 sale en rojo y pierde su validación
+        ActualizarValidadoPropuestaBD("0001", "1", #11/9/2026#, #11/15/2026#, "5", 0, False)
+        ActualizarValidadoPropuestaBD("0001", "1", #11/30/2026#, #12/6/2026#, "5", 3, True)
+        Dim Validadas = Function() Consultar("SELECT TO_CHAR(FECHA_INICIO,'DD/MM') FROM HORARIOS.HORARIOS_VALIDADOS WHERE CODIGO_PRODUCTOR = '0001' AND ANULACION_VALIDACION IS NULL ORDER BY 1").
+                                    Rows.Cast(Of DataRow).Select(Function(F) CStr(F(0))).ToArray()
+        Dim Pasos As New List(Of String())
+        Abrir(Of DetalleTrabajador)(Function(T) T.TabPreciosPactados, Function(T) T.grid_PreciosPactados, Function(T) T.cmd_HorarioSemanal, "0001",
+            Sub(Detalle)
+                Dim Semanas = Detalle.Grid_Datos
+                Assert.Equal({"12", "8", "4"}, Celdas(Semanas).Select(Function(F) F(5)))
+                Assert.Equal({"True", "False", "False"}, Celdas(Semanas).Select(Function(F) F(7)))
+                Assert.Equal("ana", Semanas.Rows(0).Cells("USUARIO_VALIDACION").Value)
+                Assert.Equal(Drawing.Color.Red, Semanas.Rows(2).DefaultCellStyle.BackColor)
+                Pasos.Add(Validadas())
+                Semanas.Rows(1).Cells("VALIDADO").Value = True
+                AlAbrirse(Sub(Mensaje) Assert.Equal("Horarios Validados correctamente", TextoDe(Mensaje)), Sub() Detalle.cmd_Grabar.PerformClick())
+                Assert.Equal("ana", Semanas.Rows(1).Cells("USUARIO_VALIDACION").Value)
+                Pasos.Add(Validadas())
+                Semanas.Rows(1).Cells("VALIDADO").Value = False
+                AlAbrirse(Sub(Mensaje) Pasos.Add({TextoDe(Mensaje)}), Sub() Detalle.cmd_Grabar.PerformClick())
+                Pasos.Add(Validadas())
+            End Sub)
+        Assert.Equal({({"02/11"}), ({"02/11", "09/11"}), ({"Horarios Validados correctamente"}), ({"02/11"})}, Pasos)
+    End Sub
+
+    <Fact>
+    Public Sub TrabajoNocturnoMuestraLasNoches()
+        Dim Detalle = Abrir(Of DetalleNocturnidad)(Function(T) T.TabHNocturnidad, Function(T) T.Grid_Nocturnidad, Function(T) T.cmd_VerDetalleHNocturnidad, "0001")
+        Assert.Equal({"LISBOA|03/11/2026|2", "LISBOA|04/11/2026|1,5"}, Celdas(Detalle.Grid_Datos).Select(Function(F) String.Join("|", F)))
+    End Sub
+
+    <Fact>
+    Public Sub FeriadosMuestraLosFestivosTrabajados()
+        Dim Detalle = Abrir(Of DetalleFestivos)(Function(T) T.H_Festivos, Function(T) T.gridFestivos, Function(T) T.cmd_DetalleFestivos, "0001")
+        Assert.Equal({"01/11/2026|SALA FITNESS|3|10|30"}, Celdas(Detalle.grid_PreciosPactados).Select(Function(F) String.Join("|", F)))
+    End Sub
+
+    <Fact>
+    Public Sub FaltaInjustificadaMuestraLasHorasPerdidas()
+        Dim Detalle = Abrir(Of DetalleAusencias)(Function(T) T.Ausencias, Function(T) T.gridAusencias, Function(T) T.cmd_DetalleAusencias, "0002")
+        Assert.Equal({"10/11/2026|SALA FITNESS|4|9|36"}, Celdas(Detalle.grid_PreciosPactados).Select(Function(F) String.Join("|", F)))
+    End Sub
+
+    <Fact>
+    Public Sub PlusAlimentacionMuestraLosDiasDeMasDeCincoHoras()
+        Dim Detalle = Abrir(Of DetallePlusAlimentacion)(Function(T) T.TabPreciosPactados, Function(T) T.grid_PreciosPactados, Function(T) T.cmd_PlusAlimentacion, "0001")
+        Assert.Equal({"03/11/2026|6,5", "05/11/2026|5,5"}, Celdas(Detalle.Grid_PlusAlimentacion).Select(Function(F) String.Join("|", F)))
+    End Sub
+End Class
