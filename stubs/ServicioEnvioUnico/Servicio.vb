@@ -108,7 +108,7 @@ Public Class Servicio
     End Function
 
     ' Lo que PostgreSQL no acepta de la sintaxis de Oracle, fuera de los literales
-    Friend Shared Function AdaptarSql(Sql As String) As String
+    Private Shared Function AdaptarSql(Sql As String) As String
         Dim Partes() As String = Sql.Split("'"c)
         For i As Integer = 0 To Partes.Length - 1 Step 2
             Partes(i) = Regex.Replace(Partes(i), "(\w+)@HORARIOS\b", "HORARIOS.$1", RegexOptions.IgnoreCase)
