@@ -8,8 +8,7 @@ Public Class DetallesTests
         Using Trabajadores = AbrirTrabajadores()
             Trabajadores.cmd_Actualizar.PerformClick()
             Trabajadores.TabControl1.SelectedTab = Pestaña(Trabajadores)
-            Dim Lista = Grid(Trabajadores)
-            Lista.CurrentCell = Lista.Rows.Cast(Of DataGridViewRow).Single(Function(F) CStr(F.Cells(0).Value) = Codigo).Cells(0)
+            Grid(Trabajadores).CurrentCell = Fila(Grid(Trabajadores), Codigo).Cells(0)
             AlAbrirse(Sub(Ventana)
                           If TypeOf Ventana Is Detalle AndAlso Abierta Is Nothing Then
                               Abierta = Ventana

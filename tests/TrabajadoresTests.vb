@@ -3,10 +3,6 @@ Imports System.IO
 Public Class TrabajadoresTests
     Inherits Prueba
 
-    Private Function Fila(Grid As DataGridView, Codigo As String) As DataGridViewRow
-        Return Grid.Rows.Cast(Of DataGridViewRow).Single(Function(F) Convert.ToString(F.Cells(0).Value) = Codigo)
-    End Function
-
     Private Function Numeros(Grid As DataGridView, Codigo As String, ParamArray Columnas() As Integer) As Double()
         Return Columnas.Select(Function(C) CDbl(Fila(Grid, Codigo).Cells(C).Value)).ToArray()
     End Function

@@ -10,13 +10,13 @@ End Class
 
 ' Lo que las pruebas comparten: abrir TrabajadoresPT como lo abre frmLogin, cerrar las ventanas modales y leer la base de datos
 Module Ventanas
-    Function AbrirTrabajadores(Optional Mes As String = "NOVIEMBRE", Optional Anho As String = "2026") As TrabajadoresPT
+    Function AbrirTrabajadores() As TrabajadoresPT
         Dim Trabajadores As New TrabajadoresPT
         Trabajadores.EstablecerInstalacion(My.Settings.CodigoInstalacion)
         Trabajadores.EstablecerUsuario(5)
         Trabajadores.Show()
-        Trabajadores.cbo_Mes.Text = Mes
-        Trabajadores.cbo_Anho.Text = Anho
+        Trabajadores.cbo_Mes.Text = "NOVIEMBRE"
+        Trabajadores.cbo_Anho.Text = "2026"
         Return Trabajadores
     End Function
 
@@ -55,9 +55,12 @@ Module Ventanas
         Return (From Fila As DataGridViewRow In Grid.Rows Where Not Fila.IsNewRow
                 Select (From Celda As DataGridViewCell In Fila.Cells Select Convert.ToString(Celda.Value)).ToArray()).ToList()
     End Function
-End Module
 
-Module Mensajes
+    ' La fila del trabajador en una lista cuya primera columna es su código
+    Function Fila(Grid As DataGridView, Codigo As String) As DataGridViewRow
+        Return Grid.Rows.Cast(Of DataGridViewRow).Single(Function(F) Convert.ToString(F.Cells(0).Value) = Codigo)
+    End Function
+
     ' El texto de un MsgBox o MessageBox de Mono, o el título de cualquier otra ventana
     Function TextoDe(Ventana As Form) As String
         Dim Campo = Ventana.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
