@@ -70,6 +70,8 @@ Public Class DetalleTrabajador
 
             Dim texto() As String = {CodInstalacion, CodProductor, tabla.Rows(i)("CENTRO"), tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"), tabla.Rows(i)("HORAS").ToString, tabla.Rows(i)("HORAS_EXTRA").ToString, ValidadoManual, NombreUsuarioVal, CodUsuarioVal, ValidadoManual}
             Grid_Datos.Rows.Add(texto)
+            Grid_Datos.Rows(i).Cells("VALIDADO").Value = ValidadoManual
+            Grid_Datos.Rows(i).Cells("VALIDADO_ANT").Value = ValidadoManual
 
             'Marcar error
             If [error] Then

@@ -41,6 +41,7 @@ Public Class DetallesTests
                 Dim Semanas = Detalle.Grid_Datos
                 Assert.Equal({"12", "8", "4"}, Celdas(Semanas).Select(Function(F) F(5)))
                 Assert.Equal({"True", "False", "False"}, Celdas(Semanas).Select(Function(F) F(7)))
+                Assert.Equal(Of Object)(True, Semanas.Rows(0).Cells("VALIDADO").FormattedValue)
                 Assert.Equal("ana", Semanas.Rows(0).Cells("USUARIO_VALIDACION").Value)
                 Assert.Equal(Drawing.Color.Red, Semanas.Rows(2).DefaultCellStyle.BackColor)
                 Pasos.Add(Validadas())
