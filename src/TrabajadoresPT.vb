@@ -20,6 +20,7 @@ Public Class TrabajadoresPT
         '   Visualizar
         ActualizarDelGestorHorarios() ' Actualiza los datos del gestor de horarios
         CrearTablaAltaBajaContratos() ' Calcula las fechas de alta y baja de los contratos de los trabajadores
+        CargarGridEnvioUnico() ' Borra la nómina y las ausencias del mes antes de volver a cargarlas
         CargarGridPactados()
         CargarVacaciones()
         CargarGridHorasExtras()

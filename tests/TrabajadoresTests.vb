@@ -25,6 +25,7 @@ Public Class TrabajadoresTests
     Public Sub ActualizarLlenaCadaPestañaConLosDatosDelMes()
         Using Trabajadores = AbrirTrabajadores()
             Trabajadores.cmd_Actualizar.PerformClick()
+            Trabajadores.cmd_Actualizar.PerformClick()
             Dim Pactados = Trabajadores.grid_PreciosPactados
             Assert.Equal({"0001", "0002", "0003"}, Celdas(Pactados).Select(Function(F) F(0)))
             ' HORAS, IMPORTE, H.CONTRATO, VENCIMENTO, BONUS, H COMISSOES, COMISSÕES
@@ -45,12 +46,12 @@ Public Class TrabajadoresTests
             ' Feriados: el mayor entre el precio de la actividad y el del festivo
             Assert.Equal({3, 60}, Numeros(Trabajadores.gridFestivos, "0001", 3, 4))
             Assert.Equal({2, 18}, Numeros(Trabajadores.gridFestivos, "0002", 3, 4))
-            ' Faltas injustificadas, que también se apuntan en SIDECU1.AUSENCIAS_PT
+            ' Faltas injustificadas, que también se apuntan en SIDECU1.AUSENCIAS_PT una sola vez aunque se actualice dos veces
             Assert.Equal({"0002", "BRUNO COSTA"}, Celdas(Trabajadores.gridAusencias).Single().Take(2))
             Assert.Equal({4, 36}, Numeros(Trabajadores.gridAusencias, "0002", 2, 3))
-            Dim Ausencia As DataRow = Consultar("SELECT * FROM SIDECU1.AUSENCIAS_PT WHERE CODIGO_PRODUCTOR = '0002'").Rows(0)
-            Assert.Equal({"F001", "10/11/2026 14:00:00", "10/11/2026 18:00:00", "36"},
-                         {Ausencia("CODIGO_RUBRICA"), CStr(Ausencia("FECHA_INICIAL")), CStr(Ausencia("FECHA_FINAL")), CStr(Ausencia("IMPORTE"))})
+            Dim Ausencia As DataRow = Consultar("SELECT * FROM SIDECU1.AUSENCIAS_PT WHERE TO_CHAR(FECHA_REGISTRO,'MMYYYY') = '112026'").Rows.Cast(Of DataRow).Single()
+            Assert.Equal({"0002", "F001", "10/11/2026 14:00:00", "10/11/2026 18:00:00", "36"},
+                         {Ausencia("CODIGO_PRODUCTOR"), Ausencia("CODIGO_RUBRICA"), CStr(Ausencia("FECHA_INICIAL")), CStr(Ausencia("FECHA_FINAL")), CStr(Ausencia("IMPORTE"))})
             ' Gastos de desplazamiento de las tareas finalizadas
             Assert.Equal({55, 15.5, 2.5, 10, 20, 4, 3, 0}, Numeros(Trabajadores.sg_GastosDesplazamiento, "0001", 2, 3, 4, 5, 6, 7, 8, 9))
         End Using
