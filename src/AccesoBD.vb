@@ -36,7 +36,7 @@ Module AccesoBD
                     WHERE
                         FECHA_INICIO < " & Funciones.ObtenerFechaOracle(FechaFin) & " AND
                         T.CODIGO_PRODUCTOR='" & TextoSQL(CodProductor) & "' AND (T.TRABAJADOR_ID,FECHA_INICIO) IN 
-                        (SELECT TRABAJADOR_ID, MAX(FECHA_INICIO) FROM TRABAJADOR_LABORAL WHERE TRABAJADOR_ID = T.TRABAJADOR_ID GROUP BY TRABAJADOR_ID)"
+                        (SELECT TRABAJADOR_ID, MAX(FECHA_INICIO) FROM TRABAJADOR_LABORAL WHERE TRABAJADOR_ID = T.TRABAJADOR_ID AND FECHA_INICIO < " & Funciones.ObtenerFechaOracle(FechaFin) & " GROUP BY TRABAJADOR_ID)"
         Return CDbl(server.DevolverString(sql, My.Settings.Password))
     End Function
 
@@ -199,7 +199,7 @@ Module AccesoBD
                     --T.CODIGO_PRODUCTOR_A3, 
                     --GREATEST(FECHA_INICIO, TRUNC(FECHA_INICIO, 'MM')) AS FECHA_INICIO_AJUSTADA,
                     --LEAST(FECHA_FIN, LAST_DAY(FECHA_INICIO)) AS FECHA_FIN_AJUSTADA,
-                    CAST(LEAST(CAST(FECHA_FIN AS DATE), LAST_DAY(FECHA_INICIO)) - GREATEST(CAST(FECHA_INICIO AS DATE), TRUNC(FECHA_INICIO, 'MM'))AS NUMBER) AS DIAS
+                    NVL(SUM(CAST(LEAST(CAST(FECHA_FIN AS DATE), LAST_DAY(TO_DATE('" & TextoSQL(MesAno) & "', 'MMYYYY'))) - GREATEST(CAST(FECHA_INICIO AS DATE), TO_DATE('" & TextoSQL(MesAno) & "', 'MMYYYY')) + 1 AS NUMBER)), 0) AS DIAS
                     FROM  HORARIOS.TRABAJADOR_VACACION TV 
                     INNER JOIN HORARIOS.TRABAJADOR T ON (T.TRABAJADOR_ID = TV.TRABAJADOR_ID)
                     WHERE 

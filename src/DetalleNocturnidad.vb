@@ -24,6 +24,7 @@ Public Class DetalleNocturnidad
                     GROUP BY TO_CHAR(TRUNC(N.FECHA),'DD/MM/YYYY'),I.ALIAS,HORAS
                     ORDER BY FECHA"
         Dim DtDetalle As DataTable = WSHorarios.ObtenerTabla(SqlDetalle, My.Settings.Password)
+        WSHorarios.Close()
         Grid_Datos.Rows.Clear()
         For i = 0 To DtDetalle.Rows.Count - 1
             Dim row = New String() {DtDetalle.Rows(i).Item("ALIAS"), DtDetalle.Rows(i).Item("FECHA"), DtDetalle.Rows(i).Item("HORAS").ToString}

@@ -40,6 +40,7 @@ Public Class DetalleTrabajador
                     "ORDER BY FECHA_INICIO"
 
         Dim tabla As DataTable = WS1.ObtenerTabla(Query, My.Settings.Password)
+        WS1.Close()
 
         Grid_Datos.Rows.Clear()
 
@@ -64,11 +65,11 @@ Public Class DetalleTrabajador
                     'Marcar error
                     ValidadoManual = False
                     [error] = True
-                    ErrorValidacionHorarioBD(CodInstalacion, CodProductor, tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"))
+                    ErrorValidacionHorarioBD(tabla.Rows(i)("CODINSTALACION"), CodProductor, tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"))
                 End If
             End If
 
-            Dim texto() As String = {CodInstalacion, CodProductor, tabla.Rows(i)("CENTRO"), tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"), tabla.Rows(i)("HORAS").ToString, tabla.Rows(i)("HORAS_EXTRA").ToString, ValidadoManual, NombreUsuarioVal, CodUsuarioVal, ValidadoManual}
+            Dim texto() As String = {tabla.Rows(i)("CODINSTALACION"), CodProductor, tabla.Rows(i)("CENTRO"), tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"), tabla.Rows(i)("HORAS").ToString, tabla.Rows(i)("HORAS_EXTRA").ToString, ValidadoManual, NombreUsuarioVal, CodUsuarioVal, ValidadoManual}
             Grid_Datos.Rows.Add(texto)
             Grid_Datos.Rows(i).Cells("VALIDADO").Value = ValidadoManual
             Grid_Datos.Rows(i).Cells("VALIDADO_ANT").Value = ValidadoManual

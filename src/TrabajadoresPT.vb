@@ -394,7 +394,7 @@ Public Class TrabajadoresPT
             ImpVencimento = 0
 
             'Si la fecha de alta es mayor que final de Mes ni se piensa en mostrar al Trabajador
-            If FechaAlta <= ObtenerFinDeMes(ObtenerMesCombo, Year(Now)) Then
+            If FechaAlta <= ObtenerFinDeMes(ObtenerMesCombo, ObtenerAnhoCombo()) Then
                 ' Tenemos que comparar el valor de la media con los días trabajados en el mes ya que existen valores
                 ' de media para días que no existen. POR EJEMPLO: Media 14 y dias de trabajo que se podrian transformar a 20
                 If String.IsNullOrEmpty(Dt.Rows(i).Item("MEDIA1").ToString) Then
@@ -626,6 +626,9 @@ Public Class TrabajadoresPT
         If Dt.Rows.Count > 0 Then
             ImpVencimento = Math.Round(CDbl(Dt.Rows(0).Item("VENCIMENTO")), 2)
             Horas_Minimas_Vencimento = Dt.Rows(0).Item("HORAS_MINIMAS")
+        Else
+            ImpVencimento = 0
+            Horas_Minimas_Vencimento = 0
         End If
 
     End Sub
@@ -759,7 +762,7 @@ Public Class TrabajadoresPT
 
         For i = 0 To grid_PreciosPactados.Rows.Count - 1
             'Actualizamos tabla de envio unico con el id de envio
-            Fecha = "01" + "/" + ObtenerMesCombo() + "/" + CStr(Year(Now))
+            Fecha = "01" + "/" + ObtenerMesCombo() + "/" + ObtenerAnhoCombo()
             NumPropuesta = 1
             InsertarEnvioUnicoPT(CodInstalacion, grid_PreciosPactados.Rows(i).Cells("CODIGO").Value, NumPropuesta, ObtenerMesCombo() + ObtenerAnhoCombo(),
                                grid_PreciosPactados.Rows(i).Cells("HORAS_MES").Value, grid_PreciosPactados.Rows(i).Cells("VENCIMENTO").Value,
@@ -878,8 +881,8 @@ Public Class TrabajadoresPT
         End If
 
         'Recalcular el importe del Vencimento de forma proporcional a los días del contrato dentro del mes
-        Dim Dtbaj As Integer = DateDiff(DateInterval.Day, FechaFinMes, FechaInicioMes, FirstDayOfWeek.Sunday)
-        Dim Dtalt As Integer = DateDiff(DateInterval.Day, FechaBaja, FechaAlta, FirstDayOfWeek.Sunday)
+        Dim Dtbaj As Integer = DateDiff(DateInterval.Day, FechaInicioMes, FechaFinMes, FirstDayOfWeek.Sunday) + 1
+        Dim Dtalt As Integer = DateDiff(DateInterval.Day, FechaAlta, FechaBaja, FirstDayOfWeek.Sunday) + 1
         ImpVencimento = Math.Round(ImpVencimento * (Dtalt / Dtbaj), 2)
 
         'Recalcular las horas y el importe basado en los minutos trabajados en las fechas correctas
@@ -930,7 +933,7 @@ Public Class TrabajadoresPT
             Next
             If Not Fila Is Nothing Then
                 Fila.Selected = True
-                grid_PreciosPactados.FirstDisplayedScrollingRowIndex = Fila.Index
+                Grid_Nocturnidad.FirstDisplayedScrollingRowIndex = Fila.Index
                 HorasNocturnidad = Fila.Cells("HORAS").Value
                 ImpNocturnidad = Fila.Cells("IMP").Value
             Else
@@ -961,7 +964,7 @@ Public Class TrabajadoresPT
         If Dt.Rows.Count > 0 Then
             HorasNocturnidad = Dt.Rows(0).Item("HORAS")
             ' Se obtiene el precio de la hora nocturna del trabajador
-            ObtenerDatosTrabajador(Dt.Rows(0).Item("CODIGO_PRODUCTOR").ToString, CodInstalacion, 0, 0, ImpNocturnidad)
+            ObtenerDatosTrabajador(Dt.Rows(0).Item("CODIGO_PRODUCTOR").ToString, ObtenerCodigoCentro(cbo_Instalacion.Text), 0, 0, ImpNocturnidad)
             ImpNocturnidad = Math.Round(HorasNocturnidad * ImpNocturnidad, 2)
         Else
             HorasNocturnidad = 0
@@ -1106,9 +1109,8 @@ Public Class TrabajadoresPT
                 If cellValue IsNot Nothing Then
                     Dim stringValue As String = cellValue.ToString()
                     If stringValue = CodigoTrabajador Then
-                        HorasFestivos = Fila.Cells("HORAS_FESTIVO").Value
-                        ImpFestivos = Fila.Cells("IMPORTE").Value
-                        Exit For
+                        HorasFestivos += Fila.Cells("HORAS_FESTIVO").Value
+                        ImpFestivos += Fila.Cells("IMPORTE").Value
                     End If
                 End If
             End If

@@ -9,7 +9,7 @@ Public Class frmLogin
         Me.passTextBox.Enabled = False
         textLabel.Text = Nothing
 
-        If userTextBox.Text = Nothing Then
+        If userTextBox.Text = Nothing Or passTextBox.Text = Nothing Then
             Me.textLabel.Visible = True
             textLabel.Text = "Nombre y contraseña necesarios"
         Else

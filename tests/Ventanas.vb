@@ -8,7 +8,7 @@ Public MustInherit Class Prueba
     End Sub
 End Class
 
-' Lo que las pruebas comparten: abrir TrabajadoresPT como lo abre frmLogin, cerrar las ventanas modales y leer la base de datos
+' Lo que las pruebas comparten: abrir TrabajadoresPT como lo abre frmLogin, cerrar las ventanas modales y leer o cambiar la base de datos
 Module Ventanas
     Function AbrirTrabajadores() As TrabajadoresPT
         Dim Trabajadores As New TrabajadoresPT
@@ -50,6 +50,10 @@ Module Ventanas
     Function Consultar(Sql As String) As DataTable
         Return New WebService1SoapClient().ObtenerTabla(Sql, My.Settings.Password)
     End Function
+
+    Sub Ejecutar(Sql As String)
+        Call New WebService1SoapClient().InsercionUpdate(Sql, My.Settings.Password)
+    End Sub
 
     Function Celdas(Grid As DataGridView) As List(Of String())
         Return (From Fila As DataGridViewRow In Grid.Rows Where Not Fila.IsNewRow
