@@ -46,12 +46,12 @@ Public Class DetalleTrabajador
 
         Dim HorasContrato As Double = 0
         Dim CodUsuarioVal = "0"
-        Dim NombreUsuarioVal = ""
+        Dim FechaValidacion = ""
         Dim HorasHorarios As Double = 0
         Dim ValidadoManual As Boolean
 
         For i = 0 To tabla.Rows.Count - 1
-            ObtenerDatosValidacionHorariosBD(tabla.Rows(i)("CODINSTALACION"), CodProductor, tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"), CodUsuarioVal, NombreUsuarioVal, HorasHorarios)
+            ObtenerDatosValidacionHorariosBD(tabla.Rows(i)("CODINSTALACION"), CodProductor, tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"), CodUsuarioVal, FechaValidacion, HorasHorarios)
             Dim [error] As Boolean = False
             If CodUsuarioVal = "0" Then
                 'Sin validar
@@ -69,7 +69,7 @@ Public Class DetalleTrabajador
                 End If
             End If
 
-            Dim texto() As String = {tabla.Rows(i)("CODINSTALACION"), CodProductor, tabla.Rows(i)("CENTRO"), tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"), tabla.Rows(i)("HORAS").ToString, tabla.Rows(i)("HORAS_EXTRA").ToString, ValidadoManual, NombreUsuarioVal, CodUsuarioVal, ValidadoManual}
+            Dim texto() As String = {tabla.Rows(i)("CODINSTALACION"), CodProductor, tabla.Rows(i)("CENTRO"), tabla.Rows(i)("FECHA_INICIO"), tabla.Rows(i)("FECHA_FIN"), tabla.Rows(i)("HORAS").ToString, tabla.Rows(i)("HORAS_EXTRA").ToString, ValidadoManual, FechaValidacion, CodUsuarioVal, ValidadoManual}
             Grid_Datos.Rows.Add(texto)
             Grid_Datos.Rows(i).Cells("VALIDADO").Value = ValidadoManual
             Grid_Datos.Rows(i).Cells("VALIDADO_ANT").Value = ValidadoManual
