@@ -11,7 +11,7 @@ Public Class DetalleNocturnidad
     Public Sub EstablecerMes(ByVal MesyAno As String)
         FiltroFecha = MesyAno
     End Sub
-    Private Sub frmDetallePactados_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub DetalleNocturnidad_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CargarGridDetalleNocturnidad()
     End Sub
     Private Sub CargarGridDetalleNocturnidad()

@@ -12,10 +12,10 @@ Public Class DetallePlusAlimentacion
     Public Sub EstablecerMes(ByVal Mes As String)
         FiltroFecha = Mes
     End Sub
-    Private Sub DetalleFestivos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        CargarGridDetalleFestivos()
+    Private Sub DetallePlusAlimentacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        CargarGridPlusAlimentacion()
     End Sub
-    Private Sub CargarGridDetalleFestivos()
+    Private Sub CargarGridPlusAlimentacion()
         Dim WSHorarios As New WebService1SoapClient
         Dim SqlDetalle As String = "SELECT CODIGO_PRODUCTOR,TO_CHAR(FECHA,'DD/MM/YYYY') FECHA, SUM(DURACION_HORAS) HORAS FROM HORARIOS.TRABAJADORES_HORARIOS
                     WHERE
