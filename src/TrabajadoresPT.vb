@@ -537,7 +537,7 @@ Public Class TrabajadoresPT
         ' Cargamos el Grid de Vacaciones para completar las horas hasta vencimento y añadir el bonus
         Dim j As Integer
         Dim Codigo_prod As String
-        Dim HorasVacaciones As Integer
+        Dim DiasVacaciones As Integer
         Dim Sql As String
         Dim Dt As DataTable
         Sql = "SELECT T.CODIGO_PRODUCTOR_A3,T.TRABAJADOR_ID,TV.FECHA_INICIO,TV.FECHA_FIN FROM HORARIOS.TRABAJADOR_VACACION TV
@@ -565,19 +565,19 @@ Public Class TrabajadoresPT
                     If FechaFin > ObtenerDiaFinal(FiltroFecha) Then
                         FechaFin = ObtenerDiaFinal(FiltroFecha)
                     End If
-                    HorasVacaciones = DateDiff(DateInterval.Day, FechaInicio, FechaFin, FirstDayOfWeek.Sunday) + 1
+                    DiasVacaciones = DateDiff(DateInterval.Day, FechaInicio, FechaFin, FirstDayOfWeek.Sunday) + 1
                     Dim ImpVencimento As Double = fila.Cells("VENCIMENTO").Value
                     ' El bonus pasa a ser lo que no ha trabajo en Portugal + las vacaciones y - el vencimento. El Bonus sería un 
                     ' Añadido del vencimento mensual en el contrato
                     ' Lo llamamos cálculo del vencimento partido por días del mes
-                    Dim VencimentoProporcional As Double = Math.Round(ImpVencimento / 22 * HorasVacaciones, 2)
-                    Dim VencimentoProporcionalSex As Double
-                    Dim DNo As Integer = Date.DaysInMonth(Year(FechaInicio), Month(FechaInicio))
-                    VencimentoProporcionalSex = Math.Round((ImpVencimento / (DNo)) * (DNo - HorasVacaciones), 2)
+                    Dim VencimentoProporcional As Double = Math.Round(ImpVencimento / 22 * DiasVacaciones, 2)
+                    Dim VencimentoProporcionalMes As Double
+                    Dim DiasMes As Integer = Date.DaysInMonth(Year(FechaInicio), Month(FechaInicio))
+                    VencimentoProporcionalMes = Math.Round((ImpVencimento / DiasMes) * (DiasMes - DiasVacaciones), 2)
 
                     Dim BonusAnt As Double = fila.Cells("BONUS").Value
                     'Cálculo del bonus con dias no trabajados extraordinarios.
-                    fila.Cells("BONUS").Value = Math.Round(VencimentoProporcionalSex + VencimentoProporcional + BonusAnt - ImpVencimento, 2)
+                    fila.Cells("BONUS").Value = Math.Round(VencimentoProporcionalMes + VencimentoProporcional + BonusAnt - ImpVencimento, 2)
                     fila.DefaultCellStyle.BackColor = Yellow
                 End If
             Next
@@ -738,8 +738,8 @@ Public Class TrabajadoresPT
     End Sub
     Private Sub cmd_ExportarExcel_Click(sender As System.Object, e As System.EventArgs) Handles cmd_ExportarExcel.Click
         Dim MesAnho As String = ObtenerMesCombo() + ObtenerAnhoCombo()
-        Dim CodInct As Integer = ObtenerCodigoCentro(cbo_Instalacion.Text)
-        GenerarCSV_Nomina(MesAnho, CodInct)
+        Dim CodInstalacion As Integer = ObtenerCodigoCentro(cbo_Instalacion.Text)
+        GenerarCSV_Nomina(MesAnho, CodInstalacion)
     End Sub
     Private Sub cmd_HorarioSemanal_Click(sender As System.Object, e As System.EventArgs) Handles cmd_HorarioSemanal.Click
         'Mostramos un detalle de las horas trabajadas por día del trabajador seleccionado
@@ -790,7 +790,7 @@ Public Class TrabajadoresPT
         Dim HorasFestivos As Double
         Dim ImpFestivos As Double
         Dim GastosDesplazamientos As Double
-        Dim VacacAnual As Integer
+        Dim DiasVacaciones As Integer
         Dim CodPTrabajador As String
 
         Dim Titulo As String = "Nº Funcionário;Fecha de Admisión;Trabajador;Horas;Vencimento Base;Horas nocturnidad;Importe Horas Nocturnidad; Ausencias No remuneradas (horas);"
@@ -808,11 +808,11 @@ Public Class TrabajadoresPT
             ObtenerHorasExtra(CodPTrabajador, HorasExtra, ImpExtra, Fila.Cells("FECALTA").Value, Fila.Cells("FECBAJA").Value)
             'Obtenemos los Festivos Trabajados por el trabajador
             ObtenerFestivos(CodPTrabajador, HorasFestivos, ImpFestivos)
-            VacacAnual = ObtenerDiasVacaciones(CodPTrabajador, FiltroFecha)
+            DiasVacaciones = ObtenerDiasVacaciones(CodPTrabajador, FiltroFecha)
             GastosDesplazamientos = ObtenerGastosDesplazamiento(CodPTrabajador)
             linea = CodPTrabajador & ";" & Fila.Cells("FECALTA").Value & ";" & Fila.Cells("TRABAJADOR").Value & ";" & Fila.Cells("HORAS_MES").Value & ";" & Fila.Cells("VENCIMENTO").Value & ";"
             linea = linea & HorasNocturnidad & ";" & ImpNocturnidad & ";" & HorasAusenciasNoRemuneradas & ";" & ImpAusenciasNoRemuneradas & "; ; ; ; ;"
-            linea = linea & VacacAnual & ";" & Fila.Cells("BONUS").Value & ";" & Fila.Cells("H_COMISIONES").Value & ";" & Fila.Cells("COMISOES").Value & ";"
+            linea = linea & DiasVacaciones & ";" & Fila.Cells("BONUS").Value & ";" & Fila.Cells("H_COMISIONES").Value & ";" & Fila.Cells("COMISOES").Value & ";"
             linea = linea & HorasExtra & ";" & ImpExtra & ";" & HorasFestivos & ";" & ImpFestivos & ";" & GastosDesplazamientos
             sb.AppendLine(linea)
         Next
@@ -881,9 +881,9 @@ Public Class TrabajadoresPT
         End If
 
         'Recalcular el importe del Vencimento de forma proporcional a los días del contrato dentro del mes
-        Dim Dtbaj As Integer = DateDiff(DateInterval.Day, FechaInicioMes, FechaFinMes, FirstDayOfWeek.Sunday) + 1
-        Dim Dtalt As Integer = DateDiff(DateInterval.Day, FechaAlta, FechaBaja, FirstDayOfWeek.Sunday) + 1
-        ImpVencimento = Math.Round(ImpVencimento * (Dtalt / Dtbaj), 2)
+        Dim DiasMes As Integer = DateDiff(DateInterval.Day, FechaInicioMes, FechaFinMes, FirstDayOfWeek.Sunday) + 1
+        Dim DiasContrato As Integer = DateDiff(DateInterval.Day, FechaAlta, FechaBaja, FirstDayOfWeek.Sunday) + 1
+        ImpVencimento = Math.Round(ImpVencimento * (DiasContrato / DiasMes), 2)
 
         'Recalcular las horas y el importe basado en los minutos trabajados en las fechas correctas
         CalcularHorasImporte(CodTrabajador, FechaAlta, FechaBaja, HorasPeriodo, ImportePeriodo)
