@@ -862,7 +862,7 @@ Public Class TrabajadoresPT
                       T.CENTRO_ID= " & ObtenerCodigoCentro(cbo_Instalacion.Text) & " AND NOT T.CODIGO_PRODUCTOR_A3 IS NULL 
                     GROUP BY  T.CODIGO_PRODUCTOR_A3,TRUNC(TL.FECHA_INICIO),TRUNC(TL.FECHA_FIN) "
         Sql = "INSERT INTO HORARIOS.TRABAJADOR_CONTRATO_LIBRA(CODIGO_TRABAJADOR,FECHA_ALTA,FECHA_BAJA) " + StrSql
-        Dim Resultado As String = WebService.InsercionUpdate(Sql, My.Settings.Password)
+        WebService.InsercionUpdate(Sql, My.Settings.Password)
 
     End Sub
 
@@ -923,8 +923,7 @@ Public Class TrabajadoresPT
                 If Not FilaGrid.IsNewRow Then
                     Dim cellValue As Object = FilaGrid.Cells(0).Value
                     If cellValue IsNot Nothing Then
-                        Dim stringValue As String = cellValue.ToString()
-                        If stringValue = CodigoTrabajador Then
+                        If cellValue.ToString() = CodigoTrabajador Then
                             Fila = FilaGrid
                             Exit For
                         End If
@@ -985,8 +984,7 @@ Public Class TrabajadoresPT
                 If Not Fila.IsNewRow Then
                     Dim cellValue As Object = Fila.Cells(0).Value
                     If cellValue IsNot Nothing Then
-                        Dim stringValue As String = cellValue.ToString()
-                        If stringValue = CodigoTrabajador Then
+                        If cellValue.ToString() = CodigoTrabajador Then
                             HorasAusencianoRemunerada = Fila.Cells("HORAS_AUSENCIA").Value
                             ImpAusenciasnoRemunerada = Fila.Cells("IMPORTE_AUSENCIA").Value
                             Exit For
@@ -1050,8 +1048,7 @@ Public Class TrabajadoresPT
                 If Not Fila.IsNewRow Then
                     Dim cellValue As Object = Fila.Cells(0).Value
                     If cellValue IsNot Nothing Then
-                        Dim stringValue As String = cellValue.ToString()
-                        If stringValue = CodigoTrabajador Then
+                        If cellValue.ToString() = CodigoTrabajador Then
                             HorasExtra = Fila.Cells("HORAS_EXTRA").Value
                             impExtra = Fila.Cells("IMP_EXTRA").Value
                             Exit For
@@ -1107,8 +1104,7 @@ Public Class TrabajadoresPT
             If Not Fila.IsNewRow Then
                 Dim cellValue As Object = Fila.Cells(0).Value
                 If cellValue IsNot Nothing Then
-                    Dim stringValue As String = cellValue.ToString()
-                    If stringValue = CodigoTrabajador Then
+                    If cellValue.ToString() = CodigoTrabajador Then
                         HorasFestivos += Fila.Cells("HORAS_FESTIVO").Value
                         ImpFestivos += Fila.Cells("IMPORTE").Value
                     End If
@@ -1119,18 +1115,15 @@ Public Class TrabajadoresPT
 
     Private Function ObtenerGastosDesplazamiento(CodigoTrabajador As String) As Double
         'Obtenemos los gastos de desplazamiento del trabajador
-        Dim Fila As DataGridViewRow = Nothing
         ObtenerGastosDesplazamiento = 0
         'Buscamos en el grid el importe
         For Each FilaGrid As DataGridViewRow In sg_GastosDesplazamiento.Rows
             If Not FilaGrid.IsNewRow Then
                 Dim cellValue As Object = FilaGrid.Cells(0).Value
                 If cellValue IsNot Nothing Then
-                    Dim stringValue As String = cellValue.ToString()
-                    If stringValue = CodigoTrabajador Then
-                        Fila = FilaGrid
+                    If cellValue.ToString() = CodigoTrabajador Then
                         'Los gastos vienen acumulados en la propia fila.
-                        ObtenerGastosDesplazamiento = Fila.Cells("TOTAL").Value
+                        ObtenerGastosDesplazamiento = FilaGrid.Cells("TOTAL").Value
                         Exit For
                     End If
                 End If
