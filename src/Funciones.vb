@@ -28,7 +28,7 @@ Module Funciones
         If ((fech_alta = FiltroFecha) And (fecha_baja = FiltroFecha)) Then Return True
         Return False
     End Function
-    Public Function ObtenerdiaInicial(ByVal FiltroFecha As String) As DateTime
+    Public Function ObtenerDiaInicial(ByVal FiltroFecha As String) As DateTime
         Try
             Dim ano As Integer
             Dim mes As Integer

@@ -559,8 +559,8 @@ Public Class TrabajadoresPT
                     Dim FechaInicio As Date = Dt.Rows(j).Item("FECHA_INICIO")
                     Dim FechaFin As Date = Dt.Rows(j).Item("FECHA_FIN")
                     ' Si las fechas de vacaciones son de otros meses se ajustan al mes
-                    If FechaInicio < ObtenerdiaInicial(FiltroFecha) Then
-                        FechaInicio = ObtenerdiaInicial(FiltroFecha)
+                    If FechaInicio < ObtenerDiaInicial(FiltroFecha) Then
+                        FechaInicio = ObtenerDiaInicial(FiltroFecha)
                     End If
                     If FechaFin > ObtenerDiaFinal(FiltroFecha) Then
                         FechaFin = ObtenerDiaFinal(FiltroFecha)

@@ -4,7 +4,7 @@ Public Class FuncionesTests
         Assert.Equal(#2/29/2028#, ObtenerFinDeMes("02", "2028"))
         Assert.Equal(#11/1/2026#, ObtenerPrimerDiaMes(#11/17/2026#))
         Assert.Equal(#11/30/2026#, ObtenerUltimoDiaMes(#11/17/2026#))
-        Assert.Equal(#11/1/2026#, ObtenerdiaInicial("112026"))
+        Assert.Equal(#11/1/2026#, ObtenerDiaInicial("112026"))
         Assert.Equal(#2/28/2027#, ObtenerDiaFinal("022027"))
         Assert.Equal("TO_DATE('05/03/2026','DD/MM/YYYY')", ObtenerFechaOracle(#3/5/2026#))
         Assert.Equal("NULL", ObtenerFechaOracle(Nothing))
@@ -12,7 +12,7 @@ Public Class FuncionesTests
 
     <Fact>
     Public Sub UnFiltroDeMesMalFormadoNoDaFecha()
-        Assert.Equal(Date.MinValue, ObtenerdiaInicial("11"))
+        Assert.Equal(Date.MinValue, ObtenerDiaInicial("11"))
         Assert.Equal(Date.MinValue, ObtenerDiaFinal("AB2026"))
     End Sub
 
