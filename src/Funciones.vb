@@ -23,9 +23,9 @@ Module Funciones
     End Function
 
     Public Function MismoMesAltaBaja(ByVal FecAlta As Date, ByVal Fecbaja As Date, ByVal FiltroFecha As String) As Boolean
-        Dim fech_alta As String = FecAlta.ToString("MM") + FecAlta.ToString("yyyy")
+        Dim fecha_alta As String = FecAlta.ToString("MM") + FecAlta.ToString("yyyy")
         Dim fecha_baja As String = Fecbaja.ToString("MM") + Fecbaja.ToString("yyyy")
-        If ((fech_alta = FiltroFecha) And (fecha_baja = FiltroFecha)) Then Return True
+        If ((fecha_alta = FiltroFecha) And (fecha_baja = FiltroFecha)) Then Return True
         Return False
     End Function
     Public Function ObtenerDiaInicial(ByVal FiltroFecha As String) As DateTime
